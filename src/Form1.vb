@@ -1,0 +1,84 @@
+Public Class Form1
+
+
+    Dim Status As Integer, Densityout As Double, Densityin As Double, Accuracy As Double, Volume As Double, Area As Double, Mass As Double, RelativeAccuracyAchieved As Double
+    Dim CenterOfGravity(-1), CenterOfVolume(-1), GlobalMomentsOfInertia(-1), PrincipalMomentsOfInertia(-1), PrincipalAxes(-1), RadiiOfGyration(-1) As Double
+    Private ObjApp, objDoc, objModel
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim i As Integer
+        Dim obj(100000) As String
+        Dim j As Integer
+        Dim Selected As String
+
+        Dim name As String
+        Dim ff As String
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Selected = (FolderBrowserDialog1.SelectedPath)
+        i = 1
+        ' Files are stored from index 1, so at most 100000 fit.
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(Selected, FileIO.SearchOption.SearchAllSubDirectories, "*.par", "*.psm")
+            obj(i) = foundFile
+            i = i + 1
+        Next
+        j = i - 1
+        ' The code reuses a running instance first. Only a newly started one is made visible.
+        On Error Resume Next
+        ObjApp = GetObject(, "SolidEdge.Application")
+        If Err.Number <> 0 Then
+            stato.Text = "Sto aprendo Solid Edge ..."
+            Err.Clear()
+            ObjApp = CreateObject("SolidEdge.Application")
+            If Err.Number <> 0 Then
+                stato.Text = "Non riesco ad avviare Solid Edge !"
+                End
+            End If
+            ObjApp.Visible = True
+        End If
+        On Error GoTo 0
+        ff = 0
+        ' Non-numeric text throws here, because error trapping is already off.
+        Densityout = dens.Text
+        Accuracy = 0.99 'indica l'accuratezza che si desidera avere per il calcolo del volume, della massa, ecc.
+
+        dati.Clear()
+        For i = 1 To j
+            objDoc = Nothing
+            objDoc = ObjApp.Documents.Open(obj(i))
+            ' Status and Densityin are written by this call, and the branch below depends on both.
+            objDoc.Models.Item(1).GetPhysicalProperties(Status, Densityin, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved)
+            If Status = 2 Then
+                objDoc.Models.Item(1).ComputePhysicalProperties(Densityout, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved, Status)
+                name = obj(i) & vbNewLine & "File aggiornato per la prima volta." & vbNewLine
+                dati.Text = dati.Text & name & vbNewLine
+            Else
+                Dim str1 As String = Densityin
+                ' The string is compared numerically, so a stored density of zero counts as not
+                ' set and is overwritten. Any other value is kept.
+                If str1 = 0 Then
+                    objDoc.Models.Item(1).ComputePhysicalProperties(Densityout, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved, Status)
+                    name = obj(i) & vbNewLine & "File aggiornato con la nuova densità." & vbNewLine
+                    dati.Text = dati.Text & name & vbNewLine
+                Else
+                    name = obj(i) & vbNewLine & "File non aggiornato." & vbNewLine
+                    dati.Text = dati.Text & name & vbNewLine
+                End If
+            End If
+            ' Every file is saved and closed, even when it was left unchanged.
+            objDoc.Save()
+            objDoc.Close()
+            ObjApp.DoIdle()
+            ' The value is rounded to a whole percent. For example, with j = 3 and i = 1 it shows
+            ' 33%. With no files found the loop never runs, so j = 0 never divides.
+            ff = CInt(100 / j * i)
+            stato.Text = "Percentuale lavoro svolto : " & ff & "%"
+
+
+        Next
+        stato.Text = "Lavoro completato."
+    End Sub
+
+    Private Sub AutoreToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AutoreToolStripMenuItem.Click
+        Form2.Show()
+    End Sub
+End Class
