@@ -31,19 +31,24 @@ Public Class Form1
             ObjApp = CreateObject("SolidEdge.Application")
             If Err.Number <> 0 Then
                 stato.Text = "Non riesco ad avviare Solid Edge !"
+                MsgBox(stato.Text, MsgBoxStyle.Critical)
                 End
             End If
             ObjApp.Visible = True
         End If
         On Error GoTo 0
         ff = 0
-        ' Non-numeric text throws here, because error trapping is already off.
+        If Not IsNumeric(dens.Text) Then
+            stato.Text = "Densità non valida !"
+            Exit Sub
+        End If
         Densityout = dens.Text
         Accuracy = 0.99 'indica l'accuratezza che si desidera avere per il calcolo del volume, della massa, ecc.
 
         dati.Clear()
         For i = 1 To j
             objDoc = Nothing
+            On Error GoTo ErroreFile
             objDoc = ObjApp.Documents.Open(obj(i))
             ' Status and Densityin are written by this call, and the branch below depends on both.
             objDoc.Models.Item(1).GetPhysicalProperties(Status, Densityin, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved)
@@ -67,11 +72,20 @@ Public Class Form1
             ' Every file is saved and closed, even when it was left unchanged.
             objDoc.Save()
             objDoc.Close()
+            GoTo ProssimoFile
+ErroreFile:
+            ' A part that cannot be opened, read or saved is closed and listed, and the run goes on.
+            dati.Text = dati.Text & obj(i) & vbNewLine & "Errore: " & Err.Description & vbNewLine & vbNewLine
+            If objDoc IsNot Nothing Then objDoc.Close()
+            Resume ProssimoFile
+ProssimoFile:
+            On Error GoTo 0
             ObjApp.DoIdle()
             ' The value is rounded to a whole percent. For example, with j = 3 and i = 1 it shows
             ' 33%. With no files found the loop never runs, so j = 0 never divides.
             ff = CInt(100 / j * i)
             stato.Text = "Percentuale lavoro svolto : " & ff & "%"
+            Me.Refresh()
 
 
         Next
