@@ -14,7 +14,7 @@ Public Class Form1
         Dim name As String
         Dim ff As String
         If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Selected = (FolderBrowserDialog1.SelectedPath)
+        Selected = FolderBrowserDialog1.SelectedPath
         i = 1
         ' Files are stored from index 1, so at most 100000 fit.
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(Selected, FileIO.SearchOption.SearchAllSubDirectories, "*.par", "*.psm")
@@ -57,10 +57,8 @@ Public Class Form1
                 name = obj(i) & vbNewLine & "File aggiornato per la prima volta." & vbNewLine
                 dati.Text = dati.Text & name & vbNewLine
             Else
-                Dim str1 As String = Densityin
-                ' The string is compared numerically, so a stored density of zero counts as not
-                ' set and is overwritten. Any other value is kept.
-                If str1 = 0 Then
+                ' A stored density of zero counts as not set and is overwritten. Any other value is kept.
+                If Densityin = 0 Then
                     objDoc.Models.Item(1).ComputePhysicalProperties(Densityout, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved, Status)
                     name = obj(i) & vbNewLine & "File aggiornato con la nuova densità." & vbNewLine
                     dati.Text = dati.Text & name & vbNewLine
