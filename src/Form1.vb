@@ -7,18 +7,18 @@ Public Class Form1
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim i As Integer
-        Dim obj(100000) As String
+        Dim files(100000) As String
         Dim j As Integer
         Dim Selected As String
 
-        Dim name As String
-        Dim ff As String
+        Dim logEntry As String
+        Dim percent As Integer
         If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Selected = FolderBrowserDialog1.SelectedPath
         i = 1
         ' Files are stored from index 1, so at most 100000 fit.
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(Selected, FileIO.SearchOption.SearchAllSubDirectories, "*.par", "*.psm")
-            obj(i) = foundFile
+            files(i) = foundFile
             i = i + 1
         Next
         j = i - 1
@@ -37,7 +37,7 @@ Public Class Form1
             ObjApp.Visible = True
         End If
         On Error GoTo 0
-        ff = 0
+        percent = 0
         If Not IsNumeric(dens.Text) Then
             stato.Text = "Densità non valida !"
             Exit Sub
@@ -49,22 +49,22 @@ Public Class Form1
         For i = 1 To j
             objDoc = Nothing
             On Error GoTo ErroreFile
-            objDoc = ObjApp.Documents.Open(obj(i))
+            objDoc = ObjApp.Documents.Open(files(i))
             ' Status and Densityin are written by this call, and the branch below depends on both.
             objDoc.Models.Item(1).GetPhysicalProperties(Status, Densityin, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved)
             If Status = 2 Then
                 objDoc.Models.Item(1).ComputePhysicalProperties(Densityout, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved, Status)
-                name = obj(i) & vbNewLine & "File aggiornato per la prima volta." & vbNewLine
-                dati.Text = dati.Text & name & vbNewLine
+                logEntry = files(i) & vbNewLine & "File aggiornato per la prima volta." & vbNewLine
+                dati.Text = dati.Text & logEntry & vbNewLine
             Else
                 ' A stored density of zero counts as not set and is overwritten. Any other value is kept.
                 If Densityin = 0 Then
                     objDoc.Models.Item(1).ComputePhysicalProperties(Densityout, Accuracy, Volume, Area, Mass, CenterOfGravity, CenterOfVolume, GlobalMomentsOfInertia, PrincipalMomentsOfInertia, PrincipalAxes, RadiiOfGyration, RelativeAccuracyAchieved, Status)
-                    name = obj(i) & vbNewLine & "File aggiornato con la nuova densità." & vbNewLine
-                    dati.Text = dati.Text & name & vbNewLine
+                    logEntry = files(i) & vbNewLine & "File aggiornato con la nuova densità." & vbNewLine
+                    dati.Text = dati.Text & logEntry & vbNewLine
                 Else
-                    name = obj(i) & vbNewLine & "File non aggiornato." & vbNewLine
-                    dati.Text = dati.Text & name & vbNewLine
+                    logEntry = files(i) & vbNewLine & "File non aggiornato." & vbNewLine
+                    dati.Text = dati.Text & logEntry & vbNewLine
                 End If
             End If
             ' Every file is saved and closed, even when it was left unchanged.
@@ -73,7 +73,7 @@ Public Class Form1
             GoTo ProssimoFile
 ErroreFile:
             ' A part that cannot be opened, read or saved is closed and listed, and the run goes on.
-            dati.Text = dati.Text & obj(i) & vbNewLine & "Errore: " & Err.Description & vbNewLine & vbNewLine
+            dati.Text = dati.Text & files(i) & vbNewLine & "Errore: " & Err.Description & vbNewLine & vbNewLine
             If objDoc IsNot Nothing Then objDoc.Close()
             Resume ProssimoFile
 ProssimoFile:
@@ -81,8 +81,8 @@ ProssimoFile:
             ObjApp.DoIdle()
             ' The value is rounded to a whole percent. For example, with j = 3 and i = 1 it shows
             ' 33%. With no files found the loop never runs, so j = 0 never divides.
-            ff = CInt(100 / j * i)
-            stato.Text = "Percentuale lavoro svolto : " & ff & "%"
+            percent = CInt(100 / j * i)
+            stato.Text = "Percentuale lavoro svolto : " & percent & "%"
             Me.Refresh()
 
 
